@@ -2,8 +2,8 @@
 # Builds the site and serves it with Mono's FastCGI server behind nginx (see README).
 #   bash run.sh install   installs what it needs: Debian's packages, npm's jquery, the NuGet packages
 #   bash run.sh           serves http://127.0.0.1:8080/error/accountinvalid.aspx until Ctrl-C
-#   bash run.sh test      runs the tests against it, beside a second copy of the site on port 8081
-#                         whose web.config names a custom logo
+#   bash run.sh test      runs the tests against it, beside copies of the site on port 8081, whose
+#                         web.config names a custom logo, and on 8082, whose web.config names none
 set -euo pipefail
 cd "$(dirname "$0")"
 here=$PWD
@@ -74,6 +74,9 @@ if [ "${1-}" = test ]; then
     cp -r src "$work/logo-site"
     sed -i 's/key="CustomLogoFileName" value=""/key="CustomLogoFileName" value="custom-logo.png"/' "$work/logo-site/web.config"
     serve "$work/logo-site" 8081
+    cp -r src "$work/no-logo-site"
+    sed -i '/key="CustomLogoFileName"/d' "$work/no-logo-site/web.config"
+    serve "$work/no-logo-site" 8082
     MAIL_LOG=$work/mail.log dotnet test tests/AccountInvalid.Tests.vbproj
 else
     echo "Serving http://127.0.0.1:8080/error/accountinvalid.aspx (Ctrl-C stops it)"

@@ -39,8 +39,8 @@ Public Class error_accountinvalid
             ' Needed for the page tiles during Add/Edit
             Page.Title = HttpUtility.HtmlEncode(Session("PageTitle"))
 
-            ' An empty custom logo name falls back to the stock logo.
-            If Not Session("CustomLogoFileName").ToString() = "" Then
+            ' An empty or missing custom logo name falls back to the stock logo.
+            If Not CStr(Session("CustomLogoFileName")) = "" Then
                 PasswordstateLogo.Attributes("src") = "/images/logos/" + Session("CustomLogoFileName").ToString()
             Else
                 PasswordstateLogo.Attributes("src") = "/images/logos/passwordstate_logo.png"

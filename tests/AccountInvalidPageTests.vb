@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Both jobs of /error/accountinvalid.aspx over HTTP, through the host that "run.sh test" starts: the site
-''' on port 8080 and, on 8081, a copy whose web.config names a custom logo. MAIL_LOG is the mail server's output.
+''' on port 8080 and copies whose web.config names a custom logo (8081) or none (8082). MAIL_LOG is the
+''' mail server's output.
 ''' </summary>
 Public Class AccountInvalidPageTests
 
@@ -30,11 +31,13 @@ Public Class AccountInvalidPageTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub FirstView_ShowsTheCustomLogoThatTheSettingsName()
+    <Theory>
+    <InlineData(8081, "custom-logo.png")>
+    <InlineData(8082, "passwordstate_logo.png")>
+    Public Sub FirstView_ShowsTheCustomLogoThatTheSettingsNameOrElseTheStockOne(port As Integer, logo As String)
         Using client = SignedIn("CORP\alice", "alice-pass")
-            Dim page = client.GetStringAsync("http://127.0.0.1:8081" & PagePath).Result
-            Assert.Contains("<img src=""/images/logos/custom-logo.png"" id=""PasswordstateLogo""", page)
+            Dim page = client.GetStringAsync("http://127.0.0.1:" & port & PagePath).Result
+            Assert.Contains("<img src=""/images/logos/" & logo & """ id=""PasswordstateLogo""", page)
         End Using
     End Sub
 
