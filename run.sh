@@ -71,12 +71,10 @@ pids+=($!)
 wait_for_port 2525
 serve "$here/src" 8080
 if [ "${1-}" = test ]; then
-    cp -r src "$work/logo-site"
-    sed -i 's/key="CustomLogoFileName" value=""/key="CustomLogoFileName" value="custom-logo.png"/' "$work/logo-site/web.config"
-    serve "$work/logo-site" 8081
-    cp -r src "$work/no-logo-site"
-    sed -i '/key="CustomLogoFileName"/d' "$work/no-logo-site/web.config"
-    serve "$work/no-logo-site" 8082
+    # serve_copy NAME SED_SCRIPT PORT: a copy of the site whose web.config SED_SCRIPT edits, on PORT.
+    serve_copy() { cp -r src "$work/$1"; sed -i "$2" "$work/$1/web.config"; serve "$work/$1" "$3"; }
+    serve_copy logo-site 's/key="CustomLogoFileName" value=""/key="CustomLogoFileName" value="custom-logo.png"/' 8081
+    serve_copy no-logo-site '/key="CustomLogoFileName"/d' 8082
     MAIL_LOG=$work/mail.log dotnet test tests/AccountInvalid.Tests.vbproj
 else
     echo "Serving http://127.0.0.1:8080/error/accountinvalid.aspx (Ctrl-C stops it)"
